@@ -96,6 +96,15 @@ Module Main
         Dim NumRighe As Integer
         Dim RigaCorr As Integer
         Dim a() As String
+
+        ' Righe del testo da 1 a NumRighe (la posizione 0 resta inutilizzata), come in SalvaOutput
+        ReadOnly Property Lines() As String()
+            Get
+                Dim Righe(NumRighe - 1) As String
+                If NumRighe > 0 Then Array.Copy(a, 1, Righe, 0, NumRighe)
+                Return Righe
+            End Get
+        End Property
     End Structure
 
     '===variabili di appoggio
@@ -236,6 +245,24 @@ Module Main
         ' For B 0.3, H 0.5 and no strip: Ix 0.0125, Area 0.15, Yg 0.25, giving 0.003125, which is
         ' B*H^3/12.
         Return Ix - Area * Yg ^ 2
+    End Function
+
+    ' Minimo degli elementi di v dall'indice i1 all'indice i2 compresi
+    Public Function Min1(ByVal i1 As Integer, ByVal i2 As Integer, ByVal v() As Single) As Single
+        Dim i As Integer
+        Min1 = v(i1)
+        For i = i1 + 1 To i2
+            If v(i) < Min1 Then Min1 = v(i)
+        Next
+    End Function
+
+    ' Massimo degli elementi di v dall'indice i1 all'indice i2 compresi
+    Public Function Max1(ByVal i1 As Integer, ByVal i2 As Integer, ByVal v() As Single) As Single
+        Dim i As Integer
+        Max1 = v(i1)
+        For i = i1 + 1 To i2
+            If v(i) > Max1 Then Max1 = v(i)
+        Next
     End Function
 
 #End Region
