@@ -52,7 +52,7 @@ Public Class RegoleTests
     <Fact>
     Public Sub LeggiDati_ApiceVirgoletteECampiVuoti()
         Dim Percorso = FileTemp(".CON")
-        Dim T As Testo
+        Dim T As Testo = Nothing
         Try
             IO.File.WriteAllLines(Percorso, {"3, 4 ' commento, 9", """a,b"", 5", "1,,2"})
             ResetTesto(T)

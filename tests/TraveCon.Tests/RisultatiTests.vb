@@ -18,14 +18,16 @@ Public Class RisultatiTests
 
     ' Quanti pixel del colore C ha il disegno della figura
     Private Function PixelDiColore(P As PictureBox, C As Color) As Integer
+        Dim N As Integer = 0
         Using B As New Bitmap(P.Width, P.Height)
             P.DrawToBitmap(B, New Rectangle(0, 0, P.Width, P.Height))
             For x = 0 To B.Width - 1
                 For y = 0 To B.Height - 1
-                    If B.GetPixel(x, y).ToArgb() = C.ToArgb() Then PixelDiColore += 1
+                    If B.GetPixel(x, y).ToArgb() = C.ToArgb() Then N += 1
                 Next
             Next
         End Using
+        Return N
     End Function
 
     <Fact>
@@ -33,7 +35,7 @@ Public Class RisultatiTests
         Dim F = Principale()
         ImpostaTrave(2, 4, 10)
         F.AttivaMenu()
-        Dim Momento, Taglio As Single()
+        Dim Momento As Single() = Nothing, Taglio As Single() = Nothing
         Dim Pixel As Integer
         Dim Scala As Single() = Nothing
         ApriEChiudi(F.VisualizzaDiagrammiToolStripMenuItem,
