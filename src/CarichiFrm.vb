@@ -117,7 +117,7 @@ Public Class CarichiFrm
     '-----------------------------------------------------------
     Private Sub EscBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EscBtn.Click
 
-        EliminaRighe(CarichiDgv, nCampi)
+        If RigheDaEliminare Then EliminaRighe(CarichiDgv, nCampi)
         RigheDaEliminare = False
         Me.Close()
 

@@ -125,7 +125,7 @@ Public Class LungFrm
 
     Private Sub EscBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EscBtn.Click
         ContrNum = False
-        EliminaRighe(LungDgv, nCampi)
+        If RigheDaEliminare Then EliminaRighe(LungDgv, nCampi)
         RigheDaEliminare = False
 
         Me.Close()

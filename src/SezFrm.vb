@@ -116,7 +116,7 @@ Public Class SezFrm
 
     Private Sub EscBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EscBtn.Click
         ContrNum = False
-        EliminaRighe(SezDgv, nCampi)
+        If RigheDaEliminare Then EliminaRighe(SezDgv, nCampi)
         RigheDaEliminare = False
         Me.Close()
     End Sub

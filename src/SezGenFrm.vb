@@ -111,7 +111,7 @@ Public Class SezGenFrm
 
     Private Sub EscBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EscBtn.Click
         ContrNum = False
-        EliminaRighe(Me.SezGenDgv, nCampi)
+        If RigheDaEliminare Then EliminaRighe(Me.SezGenDgv, nCampi)
         RigheDaEliminare = False
         Me.Close()
     End Sub

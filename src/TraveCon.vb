@@ -417,6 +417,7 @@ Public Class TraveCon
         If Leggi Then
 
             ResetTesto(TxtInp)
+            ER = False
 
             ' Leggi il file di testo FileInp
             LeggiDati(FileInp, TxtInp.a, TxtInp.NumRighe)

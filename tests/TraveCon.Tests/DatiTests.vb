@@ -118,4 +118,34 @@ Public Class DatiTests
         Assert.Equal(52, Righe)
     End Sub
 
+    <Fact>
+    Public Sub Annulla_ChiudeLeFinestreSenzaCambiareIDati()
+        Dim F = Principale()
+        ImpostaTrave(2, 4, 10)
+        F.AttivaMenu()
+        Dim Prova = Sub(Voce As ToolStripMenuItem, Finestra As Form, Griglia As DataGridView, Esc As Button)
+                        Dim Righe As Integer = -1, Aperta As Boolean = True
+                        ApriEChiudi(Voce, Sub()
+                                              Griglia.Item(0, 0).Value = "99"
+                                              Esc.PerformClick()
+                                              Righe = Griglia.Rows.Count
+                                              Aperta = Finestra.Visible
+                                          End Sub)
+                        Assert.Equal(0, Righe)
+                        Assert.False(Aperta)
+                        ApriEChiudi(Voce, Sub() Righe = Griglia.Rows.Count)
+                        Assert.Equal(2, Righe)
+                    End Sub
+        Prova(F.LunghezzaTrattiToolStripMenuItem, Forme.LungFrm, Forme.LungFrm.LungDgv, Forme.LungFrm.EscBtn)
+        Prova(F.CarichiToolStripMenuItem, Forme.CarichiFrm, Forme.CarichiFrm.CarichiDgv, Forme.CarichiFrm.EscBtn)
+        Prova(F.SezioniToolStripMenuItem, Forme.SezGenFrm, Forme.SezGenFrm.SezGenDgv, Forme.SezGenFrm.EscBtn)
+        TipoSez = 1
+        Prova(F.SezioniToolStripMenuItem, Forme.SezFrm, Forme.SezFrm.SezDgv, Forme.SezFrm.EscBtn)
+
+        Assert.Equal({0, 4.0!, 4, 0}, Ltra)
+        Assert.Equal({0, 100000.0!, 100000, 0}, Itra)
+        Assert.Equal({0.0!, 0, 0, 0}, Bw)
+        Assert.Equal({0, 10.0!, 10}, {Q(0, 1), Q(1, 1), Q(2, 1)})
+    End Sub
+
 End Class

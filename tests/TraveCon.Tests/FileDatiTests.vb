@@ -56,4 +56,29 @@ Public Class FileDatiTests
         Assert.True(F.CreaDXFToolStripMenuItem.Enabled)
     End Sub
 
+    <Fact>
+    Public Sub Apri_DopoUnFileTroncatoLeggeIlFileBuono()
+        Dim F = Principale()
+        ImpostaTrave(3, 4.5, 10)
+        Dim Buono = FileTemp(".CON"), Troncato = FileTemp(".CON")
+        Try
+            FileOut = Buono
+            F.LeggiScriviDati(False)
+            IO.File.WriteAllText(Troncato, " 2, True")
+            F.NuovoToolStripMenuItem.PerformClick()
+
+            FileInp = Troncato
+            F.LeggiScriviDati(True)
+            FileInp = Buono
+            F.LeggiScriviDati(True)
+        Finally
+            IO.File.Delete(Buono)
+            IO.File.Delete(Troncato)
+        End Try
+
+        Assert.Equal(3S, nCamp)
+        Assert.Equal({0, 4.5!, 4.5!, 4.5!, 0}, Ltra)
+        Assert.Equal(10.0!, Q(3, 1))
+    End Sub
+
 End Class
