@@ -143,7 +143,7 @@ Public Class CarichiFrm
             ' and only SbaSin, rows 0..3 hold TmpQ(0..3) and TmpQ(4) is left unchanged.
             If ((i = 0) And (Not SbaSin)) Or ((i = (nCamp + 1)) And (Not SbaDes)) Then caricoNon0 = False
             If caricoNon0 Then
-                TmpQ(i, nDiagr) = Val(VirgPunt(CStr(CarichiDgv(0, k).Value)))
+                TmpQ(i, nDiagr) = Val(VirgPunt(Convert.ToString(CarichiDgv(0, k).Value)))
                 k += 1
             End If
         Next i

@@ -353,7 +353,7 @@ Module InpOut
             ' falls just under the integer.
             CalcEsponente = CShort(NumInt - Int(Math.Log(V) / Math.Log(10) + 0.000000001) - 2)
         Else
-            CalcEsponente = CShort(NumInt - Int(Math.Log(-V) / Math.Log(10)) - 2)
+            CalcEsponente = CShort(NumInt - Int(Math.Log(-V) / Math.Log(10) + 0.000000001) - 2)
         End If
     End Function
     Private Function FormEsponente(Esponente As Int32, NumExp As Int32) As String

@@ -99,7 +99,7 @@ Public Class LungFrm
             If j = 0 And SbaSin = False Or j = nCamp + 1 And SbaDes = False Then mostra = False
             If mostra Then
                 ' Text that Val cannot read gives 0 and is rejected below.
-                Lung(j) = Val(VirgPunt(LungDgv.Item(0, k).Value))
+                Lung(j) = Val(VirgPunt(Convert.ToString(LungDgv.Item(0, k).Value)))
                 If Lung(j) <= 0 Then
                     MsgBox("Attenzione: indicare un valore maggiore di 0")
                     Exit Sub

@@ -79,10 +79,10 @@ Public Class SezFrm
             EsisteRT = True
             If (ii = 0 And Not SbaSin) Or (ii = nCamp + 1 And Not SbaDes) Then EsisteRT = False
             If EsisteRT Then
-                BwN(ii) = Val(VirgPunt(SezDgv.Item(0, Rig).Value))
-                HtotN(ii) = Val(VirgPunt(SezDgv.Item(1, Rig).Value))
-                b1(ii) = Val(VirgPunt(SezDgv.Item(2, Rig).Value))
-                h1(ii) = Val(VirgPunt(SezDgv.Item(3, Rig).Value))
+                BwN(ii) = Val(VirgPunt(Convert.ToString(SezDgv.Item(0, Rig).Value)))
+                HtotN(ii) = Val(VirgPunt(Convert.ToString(SezDgv.Item(1, Rig).Value)))
+                b1(ii) = Val(VirgPunt(Convert.ToString(SezDgv.Item(2, Rig).Value)))
+                h1(ii) = Val(VirgPunt(Convert.ToString(SezDgv.Item(3, Rig).Value)))
                 ' Flange values may be zero, which means a rectangular section. Exiting here
                 ' stores nothing and keeps the form open.
                 If BwN(ii) <= 0 Or HtotN(ii) <= 0 Then

@@ -86,7 +86,7 @@ Public Class SezGenFrm
                 IOk = False
             End If
             If IOk Then
-                temp1(i) = Val(VirgPunt(SezGenDgv.Item(0, jj).Value))
+                temp1(i) = Val(VirgPunt(Convert.ToString(SezGenDgv.Item(0, jj).Value)))
                 ' Val gives 0 for empty or non-numeric text, so such cells are rejected too.
                 If temp1(i) <= 0 Then
                     MsgBox("Attenzione: indicare un valore maggiore di 0")

@@ -66,6 +66,9 @@ Public Class TraveCon
 
     Private Sub ApriToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApriToolStripMenuItem.Click
 
+        ' Verifica, in caso di modifica, della possibilità di salvare i dati preesistenti
+        If Not EffettuaChiusura(True) Then Exit Sub
+
         Dim FileS As New OpenFileDialog
 
         ' Imposta filtro e avvia OpenFileDialog
@@ -279,12 +282,12 @@ Public Class TraveCon
             SezioniToolStripMenuItem.Enabled = True
             CarichiToolStripMenuItem.Enabled = True
 
-            ' A load case counts as loaded through Fsin, Fdes or Q over spans 1 to nCamp only.
+            ' A load case counts as loaded through Fsin, Fdes or Q over the spans and the existing overhangs.
             For iCC As Short = 1 To nCC
                 If Fsin(iCC) <> 0.0 Then Fatto = True
 
-                For i As Short = 1 To nCamp
-                    If Q(i, iCC) <> 0.0 Then Fatto = True
+                For i As Short = 0 To nCamp + 1
+                    If Q(i, iCC) <> 0.0 And (i > 0 Or SbaSin) And (i <= nCamp Or SbaDes) Then Fatto = True
                 Next
 
                 If Fdes(iCC) <> 0.0 Then Fatto = True

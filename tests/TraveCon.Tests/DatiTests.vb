@@ -47,7 +47,7 @@ Public Class DatiTests
     <Fact>
     Public Sub Sezioni_CalcolaLInerziaDellaSezioneAT()
         Principale()
-        ImpostaTrave(1, 4, 10)
+        ImpostaTrave(2, 4, 10)
         TipoSez = 1
         Dim D = Forme.SezFrm
         D.Show()
@@ -55,13 +55,19 @@ Public Class DatiTests
         D.SezDgv.Item(1, 0).Value = "50"
         D.SezDgv.Item(2, 0).Value = "100"
         D.SezDgv.Item(3, 0).Value = "10"
+        ' seconda campata rettangolare: le celle dell'ala svuotate valgono DBNull
+        D.SezDgv.Item(0, 1).Value = "30"
+        D.SezDgv.Item(1, 1).Value = "50"
+        D.SezDgv.Item(2, 1).Value = DBNull.Value
+        D.SezDgv.Item(3, 1).Value = DBNull.Value
         D.OkBtn.PerformClick()
 
         ' anima 30 x 50 e striscia 70 x 10 sulla stessa base: baricentro a 205/11 dalla base
         Dim Attesa = 30 * 50 ^ 3 / 12 + 1500 * (25 - 205 / 11) ^ 2 + 70 * 10 ^ 3 / 12 + 700 * (5 - 205 / 11) ^ 2
         Assert.Equal(Attesa, Itra(1), 0)
-        Assert.Equal({0, 30.0!, 0}, Bw)
-        Assert.Equal({0, 100.0!, 0}, B1f)
+        Assert.Equal(30 * 50 ^ 3 / 12, Itra(2), 0)
+        Assert.Equal({0, 30.0!, 30, 0}, Bw)
+        Assert.Equal({0, 100.0!, 0, 0}, B1f)
     End Sub
 
     <Fact>
@@ -99,9 +105,11 @@ Public Class DatiTests
         D.CarichiDgv(0, 1).Value = "7"
         D.ContaDiagrUd.Value = 1
         Assert.Equal("10.5", Trim(D.CarichiDgv(0, 1).Value))
+        ' una cella svuotata dall'utente vale DBNull e si legge come carico nullo
+        D.CarichiDgv(0, 2).Value = DBNull.Value
         D.OkBtn.PerformClick()
 
-        Assert.Equal({5, 10.5!, 12}, {Q(0, 1), Q(1, 1), Q(2, 1)})
+        Assert.Equal({5, 10.5!, 0}, {Q(0, 1), Q(1, 1), Q(2, 1)})
         Assert.Equal({0, 7.0!, 0}, {Q(0, 2), Q(1, 2), Q(2, 2)})
         Assert.Equal({0, 3.0!, 0}, Fsin)
         Assert.True(F.VisualizzaRisultatiToolStripMenuItem.Enabled)

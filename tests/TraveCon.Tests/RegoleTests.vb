@@ -46,6 +46,7 @@ Public Class RegoleTests
         Assert.Equal(" -12.3 kN", NumFormat("####.# kN", -12.34))
         Assert.Equal("  0.05", NumFormat("###.##", 0.05))
         Assert.Equal(" 1.23E+04", NumFormat("##.##^^^^", 12345))
+        Assert.Equal("-1.00E+03", NumFormat("##.##^^^^", -1000))
         Assert.Equal("++", NumFormat("##", 123))
     End Sub
 
