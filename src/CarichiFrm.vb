@@ -12,8 +12,9 @@ Public Class CarichiFrm
         Dim Height As Short
         Dim tmpLoc As System.Drawing.Point
 
-        ' The first bound is fixed at 51, as for Q, so it covers nCamp + 1 up to the 50-span limit.
-        ReDim TmpQ(51, nCC)
+        ' The first bound is fixed at nCampMax + 1, as for Q, so it covers nCamp + 1 up to the span
+        ' limit.
+        ReDim TmpQ(nCampMax + 1, nCC)
         ReDim TmpFsin(nCC), TmpFdes(nCC)
         For i = 1 To nCC
             For r = 0 To nCamp + 1

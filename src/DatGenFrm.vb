@@ -63,8 +63,8 @@ Public Class DatGenFrm
         If (n < 1 Or nCombCar < 1 Or EL <= 0) Then
             MsgBox("Attenzione: indicare un valore maggiore di 0")
             Exit Sub
-        ElseIf (n > 50) Then
-            MsgBox("Attenzione: il massimo numero previsto di pilastri è" & Str(50))
+        ElseIf (n > nCampMax) Then
+            MsgBox("Attenzione: il massimo numero previsto di pilastri è" & Str(nCampMax))
             Exit Sub
         End If
         '
@@ -78,9 +78,9 @@ Public Class DatGenFrm
         ' The bounds read nCamp and nCC, so the stored values must be assigned first. Preserve
         ' keeps the existing span data; with 3 spans the bounds run 0 to 4.
         ReDim Preserve Ltra(nCamp + 1), Bw(nCamp + 1), Htot(nCamp + 1), B1f(nCamp + 1), H1f(nCamp + 1), Itra(nCamp + 1)
-        ' Preserve can resize only the last dimension, so the first bound of Q stays fixed at 51,
-        ' which covers the 50-span limit.
-        ReDim Preserve Q(51, nCC), Fsin(nCC), Fdes(nCC)
+        ' Preserve can resize only the last dimension, so the first bound of Q stays fixed at
+        ' nCampMax + 1, which covers the span limit.
+        ReDim Preserve Q(nCampMax + 1, nCC), Fsin(nCC), Fdes(nCC)
         ' Without a cantilever, zero its forces so values left from an earlier setup don't carry
         ' over; index 0 is not cleared.
         If (SbaSin = False) Then

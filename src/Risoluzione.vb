@@ -68,18 +68,18 @@ Module Risoluzione
         ''   dimensione dell'array e dichiarazione della lunghezza
 
         ' punti delle campate
-        nPun = nCamp * 51 + 1
+        nPun = nCamp * (nPunCam + 1) + 1
 
         ' sbalzo sinistro
         If SbaSin = True Then
             ' Each segment stores its own start and end points: 51 per span, 21 per overhang. The
             ' extra 1 counted for the spans is the closing slot Z(nPun).
-            nPun = nPun + 20 + 1
+            nPun = nPun + nPunSba + 1
         End If
 
         ' sbalzo a destra
         If SbaDes = True Then
-            nPun = nPun + 20 + 1
+            nPun = nPun + nPunSba + 1
         End If
 
         ''----------------------------------------------------------------------------------
@@ -107,9 +107,9 @@ Module Risoluzione
         For iCamp = Kinf To Ksup
 
             If iCamp = 0 Or iCamp = nCamp + 1 Then
-                nSuddiviso = 20
+                nSuddiviso = nPunSba
             Else
-                nSuddiviso = 50
+                nSuddiviso = nPunCam
             End If
 
             ' Starting at 0 repeats the previous segment's end abscissa, so each inner support has
@@ -316,9 +316,9 @@ Module Risoluzione
 
             ' numero delle suddivisioni del tratto
             If KinNod = 0 Or KinNod = nCamp + 1 Then
-                Npas = 20
+                Npas = nPunSba
             Else
-                Npas = 50
+                Npas = nPunCam
             End If
 
             ' punti di discretizzazione del tratto

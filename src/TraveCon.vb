@@ -2,7 +2,7 @@ Public Class TraveCon
 
     Private Sub TraveFon_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
-        VersLbl.Text = "versione 2.2.b del 05.14"
+        VersLbl.Text = Vers
 
         ' Impostazione iniziale di DatiDaSalvare a FALSE
         DatiDaSalvare = False
@@ -53,7 +53,7 @@ Public Class TraveCon
             ReDim H1f(nCamp)
             ReDim Itra(nCamp)
 
-            ReDim Q(51, nCC)
+            ReDim Q(nCampMax + 1, nCC)
 
             Etra = 0
 
@@ -456,7 +456,7 @@ Public Class TraveCon
             ReDim H1f(nCamp + 1)
             ReDim Itra(nCamp + 1)
 
-            ReDim Q(51, nCC)
+            ReDim Q(nCampMax + 1, nCC)
             ReDim Fsin(nCC)
             ReDim Fdes(nCC)
         End If
