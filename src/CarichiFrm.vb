@@ -135,15 +135,15 @@ Public Class CarichiFrm
     '--------------------------------------------------------------
     Private Sub LeggiValori(ByVal nDiagr As Short)
         Dim i As Short, k As Short
-        Dim caricoNon0 As Boolean
+        Dim mostra As Boolean
 
         k = 0
         For i = 0 To nCamp + 1
-            caricoNon0 = True
+            mostra = True
             ' Grid row k maps to TmpQ index i, skipping an absent end cantilever. With nCamp = 3
             ' and only SbaSin, rows 0..3 hold TmpQ(0..3) and TmpQ(4) is left unchanged.
-            If ((i = 0) And (Not SbaSin)) Or ((i = (nCamp + 1)) And (Not SbaDes)) Then caricoNon0 = False
-            If caricoNon0 Then
+            If ((i = 0) And (Not SbaSin)) Or ((i = (nCamp + 1)) And (Not SbaDes)) Then mostra = False
+            If mostra Then
                 TmpQ(i, nDiagr) = Val(VirgPunt(Convert.ToString(CarichiDgv(0, k).Value)))
                 k += 1
             End If
@@ -154,15 +154,15 @@ Public Class CarichiFrm
     '--------------------------------------------------------------
     Private Sub VisualizzaQF()
         Dim k As Short, i As Short
-        Dim caricoNon0 As Boolean
+        Dim mostra As Boolean
         Dim strCariche As String, strFsin As String, strFdes As String
 
         NumDiagrLbl.Text = "Condizione di carico" & Str(nDiagr)
         k = 0
         For i = 0 To nCamp + 1
-            caricoNon0 = True
-            If ((i = 0) And (Not SbaSin)) Or ((i = (nCamp + 1)) And (Not SbaDes)) Then caricoNon0 = False
-            If caricoNon0 Then
+            mostra = True
+            If ((i = 0) And (Not SbaSin)) Or ((i = (nCamp + 1)) And (Not SbaDes)) Then mostra = False
+            If mostra Then
                 ' Zero is shown blank; Val reads a blank back as 0.
                 If TmpQ(i, nDiagr) = 0 Then
                     strCariche = ""

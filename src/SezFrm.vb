@@ -5,7 +5,7 @@ Public Class SezFrm
     Public RigheDaEliminare As Boolean
 
     Private Sub SezFrm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Punto As Point, Sing As Short, EsisteRT As Boolean, Str1 As String
+        Dim Punto As Point, AltO As Short, EsisteRT As Boolean, Str1 As String
         Dim ii As Short, Rig As Short, Hmax As Short = 450
 
         nCampi = nCamp
@@ -13,7 +13,7 @@ Public Class SezFrm
         If SbaDes Then nCampi += 1
         ' Height is 22 px per row plus header and 2 px, capped at 450. With 3 rows and a 23 px
         ' header: 66 + 23 + 2 = 91.
-        Sing = Math.Min(22 * nCampi + SezDgv.ColumnHeadersHeight + 2, Hmax)
+        AltO = Math.Min(22 * nCampi + SezDgv.ColumnHeadersHeight + 2, Hmax)
         ' ContrNum is off while rows are inserted so NumPDgv_CellContent does not renumber a
         ' half-filled grid.
         ContrNum = False
@@ -26,7 +26,7 @@ Public Class SezFrm
             .Width = 483
             ' At the cap a vertical scrollbar appears, so column 4 gives up its width to keep the
             ' grid at 483.
-            If Sing = Hmax Then
+            If AltO = Hmax Then
                 .Columns(4).Width = 100 - SystemInformation.VerticalScrollBarWidth
             Else
                 .Columns(4).Width = 100
@@ -50,18 +50,18 @@ Public Class SezFrm
                 End If
             Next
             NumerazioneTratti(SezDgv, 4)
-            .Height = Sing
+            .Height = AltO
             .AllowUserToAddRows = False
             .Item(0, 0).Selected = False
         End With
         With Punto
             .X = 20
-            .Y = Sing + 40
+            .Y = AltO + 40
         End With
         OkBtn.Location = Punto
         Punto.X = 181
         EscBtn.Location = Punto
-        Me.Height = Sing + 110
+        Me.Height = AltO + 110
         Me.Visible = True
         ' Any close path, including the title bar, must remove the rows unless a button already
         ' did.

@@ -5,10 +5,10 @@ Public Class SezGenFrm
     Public RigheDaEliminare As Boolean
 
     Private Sub SezGenFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Location As Point
-        Dim Hform, Rows As Short
+        Dim Punto As Point
+        Dim Hmax, AltO As Short
 
-        Hform = 450
+        Hmax = 450
         nCampi = nCamp
         If SbaSin Then
             nCampi = nCampi + 1
@@ -16,9 +16,9 @@ Public Class SezGenFrm
         If SbaDes Then
             nCampi = nCampi + 1
         End If
-        ' Grid height is 22 px per row plus 23 for the header, capped at Hform; e.g. 3 rows give
+        ' Grid height is 22 px per row plus 23 for the header, capped at Hmax; e.g. 3 rows give
         ' 3*22+23 = 89.
-        Rows = Math.Min(nCampi * 22 + 23, Hform)
+        AltO = Math.Min(nCampi * 22 + 23, Hmax)
         ContrNum = False
         For i As Short = 0 To nCampi - 1 'inserisce le righe
             Me.SezGenDgv.Rows.Insert(i, "", "")
@@ -28,7 +28,7 @@ Public Class SezGenFrm
             .Width = 223
             ' Only at the cap does the grid scroll, so the column gives up room for the vertical
             ' scroll bar.
-            If Rows = Hform Then
+            If AltO = Hmax Then
                 .Columns(1).Width = 100 - SystemInformation.VerticalScrollBarWidth
             Else
                 .Columns(1).Width = 100
@@ -36,14 +36,14 @@ Public Class SezGenFrm
             Dim j As Short = 0
             Dim stringa As String
             For k As Short = 0 To nCamp + 1
-                Dim nomeCol As Boolean
-                nomeCol = True
+                Dim mostra As Boolean
+                mostra = True
                 ' Index 0 is used only with SbaSin and index nCamp+1 only with SbaDes; j counts
                 ' grid rows, so it advances only for used indices.
                 If k = 0 And Not SbaSin Or k = nCamp + 1 And Not SbaDes Then
-                    nomeCol = False
+                    mostra = False
                 End If
-                If nomeCol Then
+                If mostra Then
                     If Itra(k) = 0 Then
                         stringa = ""
                     Else
@@ -56,51 +56,50 @@ Public Class SezGenFrm
                 End If
             Next k
             NumerazioneTratti(Me.SezGenDgv, 1)
-            .Height = Rows
+            .Height = AltO
             .AllowUserToAddRows = False
             .Item(0, 0).Selected = False
         End With
         'Serve a posizionare la tabella
-        Location.X = 20
-        Location.Y = Rows + 40
-        OkBtn.Location = Location
-        Location.X = 181
-        EscBtn.Location = Location
-        Me.Height = Rows + 110
+        Punto.X = 20
+        Punto.Y = AltO + 40
+        OkBtn.Location = Punto
+        Punto.X = 181
+        EscBtn.Location = Punto
+        Me.Height = AltO + 110
         Me.Visible = True
         RigheDaEliminare = True
     End Sub
 
     Private Sub OkBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkBtn.Click
-        Dim temp1(), temp2(), temp3(), temp4(), temp5() As Single
-        ReDim temp2(nCamp + 1), temp3(nCamp + 1), temp4(nCamp + 1), temp5(nCamp + 1), temp1(nCamp + 1)
-        Dim IOk As Boolean
+        Dim ItraN(nCamp + 1) As Single
+        Dim mostra As Boolean
         Dim jj As Short
 
         ContrNum = False
         jj = 0
         For i As Short = 0 To nCamp + 1
-            IOk = True
+            mostra = True
             ' Same index mapping as in Load, so row jj matches Itra(i).
             If i = 0 And Not SbaSin Or i = nCamp + 1 And Not SbaDes Then
-                IOk = False
+                mostra = False
             End If
-            If IOk Then
-                temp1(i) = Val(VirgPunt(Convert.ToString(SezGenDgv.Item(0, jj).Value)))
+            If mostra Then
+                ItraN(i) = Val(VirgPunt(Convert.ToString(SezGenDgv.Item(0, jj).Value)))
                 ' Val gives 0 for empty or non-numeric text, so such cells are rejected too.
-                If temp1(i) <= 0 Then
+                If ItraN(i) <= 0 Then
                     MsgBox("Attenzione: indicare un valore maggiore di 0")
                     Exit Sub
                 Else
                     jj = jj + 1
                 End If
             Else
-                temp1(i) = 0
+                ItraN(i) = 0
             End If
         Next i
         ' Nothing is saved until every row has passed the check above.
         For i As Short = 0 To nCamp + 1
-            Assegna(Itra(i), temp1(i), DatiDaSalvare)
+            Assegna(Itra(i), ItraN(i), DatiDaSalvare)
         Next i
         EliminaRighe(Me.SezGenDgv, nCampi)
         ' Close raises FormClosing; clearing this stops the rows being deleted twice.
@@ -116,7 +115,7 @@ Public Class SezGenFrm
         Me.Close()
     End Sub
 
-    Private Sub SezFrm_FormClosing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosing
+    Private Sub SezGenFrm_FormClosing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosing
         ContrNum = False
         If RigheDaEliminare Then
             EliminaRighe(Me.SezGenDgv, nCampi)

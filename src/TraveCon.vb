@@ -1,6 +1,6 @@
 Public Class TraveCon
 
-    Private Sub TraveFon_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub TraveCon_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         VersLbl.Text = Vers
 
@@ -253,7 +253,7 @@ Public Class TraveCon
     ''' FormClosing gets no cancel argument here, and EffettuaChiusura(False) always returns True,
     ''' so closing always ends the program after the save prompt.
     ''' </summary>
-    Private Sub TraveFon_FormClosing(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosing
+    Private Sub TraveCon_FormClosing(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosing
 
         ' Controlla i dati non salvati prima di chiudere
         If EffettuaChiusura(False) Then
