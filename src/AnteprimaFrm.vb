@@ -80,7 +80,7 @@ Public Class AnteprimaFrm
 
         'Convertiamo ed etichettiamo il valore sul diagramma
 
-        nDiagr = Convert.ToInt16(ContaDiagrUd.Value)
+        nDiagr = ContaDiagrUd.Value
         NumDiagrLbl.Text = "Condizione di carico" + Str(nDiagr)
 
         'Importazione dei dati.

@@ -89,7 +89,7 @@ Public Class CarichiFrm
         ' Store the grid into the case still shown before nDiagr moves on, or edits to that case
         ' are lost.
         LeggiValori(nDiagr)
-        nDiagr = CShort(ContaDiagrUd.Value)
+        nDiagr = ContaDiagrUd.Value
         VisualizzaQF()
 
     End Sub

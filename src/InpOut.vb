@@ -252,28 +252,28 @@ Module InpOut
 
         'NUMERO CIFRE PARTE NON ESPONENTE
         nDE = 0
-        nDF = CShort(Len(StrNE))
+        nDF = Len(StrNE)
         For P = 1 To Len(StrNE)
             StrVal = Mid(StrNE, P, 1)
             If StrVal = "." Then
                 If nDE = 0 Then
-                    nDE = CShort(P)
+                    nDE = P
                 Else
-                    nDF = CShort(P - 1)
+                    nDF = P - 1
                     Exit For
                 End If
             ElseIf StrVal <> "#" Then
-                nDF = CShort(P - 1)
+                nDF = P - 1
                 Exit For
             End If
         Next
         ' Without a point, NumLunInt becomes -1 and the value prints as an integer across all nDF
         ' positions.
-        If nDE = 0 Then nDE = CShort(nDF + 1)
+        If nDE = 0 Then nDE = nDF + 1
         NumLunInt = nDF - nDE
 
         'CALCOLA NUMERO DIGITI ESPONENTI
-        NumLunEse = CShort(nDE - 1)
+        NumLunEse = nDE - 1
         Ese = 0
         ' Four carets right after the digits ask for a two-digit exponent. The five-caret test
         ' comes second so that it overrides, giving three digits.
@@ -281,10 +281,7 @@ Module InpOut
         If InStr(StrNE, "^^^^^", CompareMethod.Binary) = nDF + 1 Then Ese = 3
 
         If Ese Then
-            Dim e As Int32
-            e = NumLunEse
-            TipoFormat = CalcEsponente(V, e)
-            NumLunEse = CShort(e)
+            TipoFormat = CalcEsponente(V, NumLunEse)
             Esp = FormEsponente(TipoFormat, Ese)
             V = V * 10 ^ TipoFormat
         End If
@@ -351,9 +348,9 @@ Module InpOut
             ' For example, V=12345 at width 2 gives 2-4-2=-4, so "##.##^^^^" prints " 1.23E+04".
             ' The 1e-9 keeps exact powers such as 1000 at the right count, since their log ratio
             ' falls just under the integer.
-            CalcEsponente = CShort(NumInt - Int(Math.Log(V) / Math.Log(10) + 0.000000001) - 2)
+            CalcEsponente = NumInt - Int(Math.Log(V) / Math.Log(10) + 0.000000001) - 2
         Else
-            CalcEsponente = CShort(NumInt - Int(Math.Log(-V) / Math.Log(10) + 0.000000001) - 2)
+            CalcEsponente = NumInt - Int(Math.Log(-V) / Math.Log(10) + 0.000000001) - 2
         End If
     End Function
     Private Function FormEsponente(Esponente As Int32, NumExp As Int32) As String
@@ -403,7 +400,7 @@ Module InpOut
         'SALVA TESTO IN PART. OUTPUT DI IMMAGINI
         Dim i As Integer, N As Int16
 
-        N = CShort(FreeFile())
+        N = FreeFile()
         ' Output mode replaces any existing file.
         FileOpen(N, FO, OpenMode.Output)
         For i = 1 To Txt.NumRighe
@@ -423,7 +420,7 @@ Module InpOut
             Exit Function
         End If
         N = ""
-        Lungh = CShort(Len(S))
+        Lungh = Len(S)
         For i = 1 To Lungh
             Dato = Mid(S, i, 1)
             If Dato = "," Then Dato = "."

@@ -132,13 +132,11 @@ Module Main
     End Sub
 
     Public Function NomeFileConEst(ByVal NF As String) As String
-        Dim L As Short
         Dim NomeF As String
         Dim Pos As Short
         ' Reversing lets InStr find the last backslash. For "C:\dati\trave.tc" it sits at 9 in the
         ' reversed text, giving Right(NF, 8) = "trave.tc". A path ending in "\" gives "".
         Dim Tmp As String = RevStringa(NF)
-        L = Len(NF)
         Pos = InStr(Tmp, "\")
         NomeF = ""
         If Pos = 0 Then
@@ -150,9 +148,7 @@ Module Main
     End Function
 
     Public Function NomeFileSenzaEst(ByVal NF As String) As String
-        Dim L As Short
         Dim Tmp As String = NomeFileConEst(NF)
-        L = Len(Tmp)
         Dim NomeF As String
         ' InStr finds the first dot, so "trave.v2.tc" gives "trave"; a name starting with a dot
         ' gives "".

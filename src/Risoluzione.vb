@@ -192,12 +192,12 @@ Module Risoluzione
         Ms(0) = 0
         ' Cantilever root moment: Q*L^2/2 from the load plus the tip force times the length.
         ' Example: Q = 10, L = 2, Fsin = 5 gives 30. It is negated later to become hogging.
-        Md(0) = CSng(Q(0) * Ltra(0) ^ 2 / 2 + Fsin * Ltra(0))
+        Md(0) = Q(0) * Ltra(0) ^ 2 / 2 + Fsin * Ltra(0)
 
         For KinNod = 1 To nCamp
 
             'momento flettente a fine campata
-            Md(KinNod) = CSng(Q(KinNod) * Ltra(KinNod) ^ 2 / 12)
+            Md(KinNod) = Q(KinNod) * Ltra(KinNod) ^ 2 / 12
             'momento flettente a inizio campata
             Ms(KinNod) = -Md(KinNod)
 
@@ -205,12 +205,12 @@ Module Risoluzione
 
         '   sbalzo bordo destro
         ' momento flettente sullo sbalzo destro
-        Ms(nCamp + 1) = CSng(-Q(nCamp + 1) * Ltra(nCamp + 1) ^ 2 / 2 - Fdes * Ltra(nCamp + 1))
+        Ms(nCamp + 1) = -Q(nCamp + 1) * Ltra(nCamp + 1) ^ 2 / 2 - Fdes * Ltra(nCamp + 1)
         Md(nCamp + 1) = 0
 
         ' vettore delle rigidezze delle campate
         For KinNod = 1 To nCamp
-            K(KinNod) = CSng(Etra * Itra(KinNod) / Ltra(KinNod) / 100000.0)
+            K(KinNod) = Etra * Itra(KinNod) / Ltra(KinNod) / 100000.0
         Next
 
         '--------------------------------------------------------------------------------
@@ -244,18 +244,18 @@ Module Risoluzione
             ' The right-hand side is reduced by the same factor. Fi holds the right-hand side
             ' until back substitution overwrites it with rotations; each update is rounded to
             ' Single while A and B stay Double.
-            Fi(KinNod) = CSng(Fi(KinNod) - B(KinNod - 1) * Fi(KinNod - 1) / A(KinNod - 1))
+            Fi(KinNod) = Fi(KinNod) - B(KinNod - 1) * Fi(KinNod - 1) / A(KinNod - 1)
         Next KinNod
 
         '-------------------------------------------------------------------------------
         '  rotazione sull'ultimo nodo
-        Fi(nCamp + 1) = CSng(Fi(nCamp + 1) / A(nCamp + 1))
+        Fi(nCamp + 1) = Fi(nCamp + 1) / A(nCamp + 1)
 
         '   soluzione del sistema con la sostituzione all'indietro
         For KinNod = nCamp To 1 Step -1
             ' The last node has no span to its right, so B(nCamp + 1) is never set and back
             ' substitution starts at nCamp.
-            Fi(KinNod) = CSng((Fi(KinNod) - B(KinNod) * Fi(KinNod + 1)) / A(KinNod))
+            Fi(KinNod) = (Fi(KinNod) - B(KinNod) * Fi(KinNod + 1)) / A(KinNod)
         Next KinNod
 
         '  sbalzo bordo sinistro (al termine del ciclo KinNod = 0)
@@ -331,7 +331,7 @@ Module Risoluzione
                 htra = Ltra(KinNod) * Kpcamp / Npas
                 ' calcolo del taglio V e del Momento Flettente M
                 V(Kpun) = Vs(KinNod) - Q(KinNod) * htra
-                M(Kpun) = CSng(Ms(KinNod) + Vs(KinNod) * htra - Q(KinNod) * htra ^ 2 / 2)
+                M(Kpun) = Ms(KinNod) + Vs(KinNod) * htra - Q(KinNod) * htra ^ 2 / 2
 
             Next Kpcamp
             ' fine del ciclo di posizione sul Tratto
@@ -595,9 +595,9 @@ Module Risoluzione
             For iPsca = 0 To 5
                 ' Six stations at fifths of the length; for L = 5 m they fall at 0, 1, 2, 3, 4, 5
                 ' m. Same formulas as the point sampling.
-                ingscal = CSng(iPsca / 5 * Ltra(iCamp))
+                ingscal = iPsca / 5 * Ltra(iCamp)
                 Vtra = Vs(iCamp) - Q(iCamp) * ingscal
-                Mtra = CSng(Ms(iCamp) + Vs(iCamp) * ingscal - Q(iCamp) * System.Math.Pow(ingscal, 2) / 2)
+                Mtra = Ms(iCamp) + Vs(iCamp) * ingscal - Q(iCamp) * System.Math.Pow(ingscal, 2) / 2
                 TestoX = TestoX + NumFormat("   ###.## m ", ingscal)
                 TestoM = TestoM + NumFormat("  ####.# kNm", Mtra)
                 TestoV = TestoV + NumFormat("  ####.# kN ", Vtra)
