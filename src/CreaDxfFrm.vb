@@ -121,39 +121,39 @@ Public Class CreaDxfFrm
         xIniz = 1.5 * Dist * ScalaL
 
         'intestazione
-        AggiungiRiga("0", numRig, RigTxT)
+        AggiungiRiga("0", numRig, RigTxt)
         ' Only an ENTITIES section is written, with no HEADER or TABLES.
-        AggiungiRiga("SECTION", numRig, RigTxT)
-        AggiungiRiga("2", numRig, RigTxT)
-        AggiungiRiga("ENTITIES", numRig, RigTxT)
+        AggiungiRiga("SECTION", numRig, RigTxt)
+        AggiungiRiga("2", numRig, RigTxt)
+        AggiungiRiga("ENTITIES", numRig, RigTxt)
 
         'linea di chiusura del primo diagramma
-        LineDxf(Trave.Z(0), xIniz, Trave.Z(Trave.nPun) * 100, xIniz, numRig, RigTxT)
+        LineDxf(Trave.Z(0), xIniz, Trave.Z(Trave.nPun) * 100, xIniz, numRig, RigTxt)
 
         'grafici delle varie condizioni di carico (primo diagramma)
         For j = 1 To nCC
             ' The negative factor draws positive moments below the baseline. Example: ScalaL = 50,
             ' ScalaM = 10 and M = 20 give a point 100 units below it.
-            Diagramma(Trave.nPun, Trave.Z, CondCar(j).M, 100, -ScalaL / ScalaM, 0.0, xIniz, numRig, RigTxT)
+            Diagramma(Trave.nPun, Trave.Z, CondCar(j).M, 100, -ScalaL / ScalaM, 0.0, xIniz, numRig, RigTxt)
         Next
 
         'diminuisco di "Dist * ScalaL" la x iniziale
         xIniz = xIniz - Dist * ScalaL
 
         'linea di chiusura del secondo diagramma
-        LineDxf(Trave.Z(0), xIniz, Trave.Z(Trave.nPun) * 100, xIniz, numRig, RigTxT)
+        LineDxf(Trave.Z(0), xIniz, Trave.Z(Trave.nPun) * 100, xIniz, numRig, RigTxt)
 
         'grafici delle varie condizioni di carico (secondo diagramma)
         For j = 1 To nCC
             ' The positive factor draws positive shear above the baseline.
-            Diagramma(Trave.nPun, Trave.Z, CondCar(j).V, 100, +ScalaL / ScalaV, 0.0, xIniz, numRig, RigTxT)
+            Diagramma(Trave.nPun, Trave.Z, CondCar(j).V, 100, +ScalaL / ScalaV, 0.0, xIniz, numRig, RigTxt)
         Next
 
         'la chiusura
-        AggiungiRiga("0", numRig, RigTxT)
-        AggiungiRiga("ENDSEC", numRig, RigTxT)
-        AggiungiRiga("0", numRig, RigTxT)
-        AggiungiRiga("EOF", numRig, RigTxT)
+        AggiungiRiga("0", numRig, RigTxt)
+        AggiungiRiga("ENDSEC", numRig, RigTxt)
+        AggiungiRiga("0", numRig, RigTxt)
+        AggiungiRiga("EOF", numRig, RigTxt)
 
         'apri il file
         NumFileDxf = FreeFile()
@@ -162,7 +162,7 @@ Public Class CreaDxfFrm
 
         'scrivi file
         For i = 1 To numRig
-            PrintLine(NumFileDxf, RigTxT(i))
+            PrintLine(NumFileDxf, RigTxt(i))
         Next
 
         'chiudi file

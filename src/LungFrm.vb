@@ -32,7 +32,7 @@ Public Class LungFrm
         Next
         ContrNum = True
         With LungDgv
-            'NUOVO: calcolo la larghezza della scrollbar verticale in pixel in modo da 
+            'calcolo la larghezza della scrollbar verticale in pixel in modo da 
             'evitare la comparsa della scrollbar
             If AltO = AltMax Then
                 ' Height is capped at AltMax and only then does the grid scroll, so the column
@@ -82,7 +82,7 @@ Public Class LungFrm
         EscBtn.Location = P2
 
         Me.Height = AltO + 110
-        Me.Visible() = True
+        Me.Visible = True
         ' From here a close by the title bar still removes the inserted rows in FormClosing.
         RigheDaEliminare = True
     End Sub
